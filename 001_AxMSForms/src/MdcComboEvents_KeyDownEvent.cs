@@ -1,0 +1,19 @@
+using System.Windows.Forms;
+
+namespace AxMSForms {
+  // Event class for event KeyDown
+  public class MdcComboEvents_KeyDownEvent {
+    /// <summary>
+    /// keyCode is a returned reference the handler can change; shift is a plain value.
+    /// </summary>
+    public MSForms.ReturnInteger keyCode;
+    public short shift;
+
+    public MdcComboEvents_KeyDownEvent(
+                MSForms.ReturnInteger keyCode,
+                short shift) {
+      this.keyCode = keyCode;
+      this.shift = shift;
+    }
+  }
+}

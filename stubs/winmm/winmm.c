@@ -1,0 +1,11 @@
+/* Stand-in for winmm.dll, a Windows DLL not to be had here: exports timeGetTime as the Header module declares it. */
+#include <stdint.h>
+#include <time.h>
+
+/* Milliseconds of a monotonic clock, as a 64-bit integer. */
+int64_t timeGetTime(void)
+{
+    struct timespec now;
+    clock_gettime(CLOCK_MONOTONIC, &now);
+    return (int64_t)now.tv_sec * 1000 + now.tv_nsec / 1000000;
+}

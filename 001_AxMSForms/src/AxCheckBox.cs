@@ -331,4 +331,162 @@ namespace AxMSForms
             this.shift = shift;
         }
     }
+    
+    /// <summary>
+    /// Wrapper for the Microsoft Forms 2.0 CheckBox ActiveX control. AxCheckBoxEventMulticaster
+    /// receives the control's COM events and raises them here as .NET events, with this wrapper as
+    /// sender.
+    /// </summary>
+    public class AxCheckBox : System.Windows.Forms.AxHost
+    {
+        private AxCheckBoxEventMulticaster eventMulticaster;
+
+        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+
+        public AxCheckBox() : base("8bd21d40-ec42-11ce-9e0d-00aa006002f3")
+        {
+        }
+
+        public event MdcCheckBoxEvents_BeforeDragOverEventHandler BeforeDragOver;
+
+        public event MdcCheckBoxEvents_BeforeDropOrPasteEventHandler BeforeDropOrPaste;
+
+        public event EventHandler Change;
+
+        public event EventHandler ClickEvent;
+
+        public event MdcCheckBoxEvents_DblClickEventHandler DblClick;
+
+        public event MdcCheckBoxEvents_ErrorEventHandler Error;
+
+        public event MdcCheckBoxEvents_KeyDownEventHandler KeyDownEvent;
+
+        public event MdcCheckBoxEvents_KeyPressEventHandler KeyPressEvent;
+
+        public event MdcCheckBoxEvents_KeyUpEventHandler KeyUpEvent;
+
+        public event MdcCheckBoxEvents_MouseDownEventHandler MouseDownEvent;
+
+        public event MdcCheckBoxEvents_MouseMoveEventHandler MouseMoveEvent;
+
+        public event MdcCheckBoxEvents_MouseUpEventHandler MouseUpEvent;
+
+        /// <summary>
+        /// Connects this wrapper's multicaster to the control, so that the control's events reach
+        /// the handlers.
+        /// </summary>
+        protected override void CreateSink()
+        {
+            this.eventMulticaster = new AxCheckBoxEventMulticaster(this);
+            this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.GetOcx(), this.eventMulticaster, typeof(MSForms.MdcCheckBoxEvents));
+        }
+
+        /// <summary>
+        /// Disconnects the multicaster, so that a recreated handle does not connect it twice.
+        /// </summary>
+        protected override void DetachSink()
+        {
+            if (this.cookie != null)
+            {
+                this.cookie.Disconnect();
+                this.cookie = null;
+            }
+        }
+
+        internal void RaiseOnBeforeDragOver(object sender, MdcCheckBoxEvents_BeforeDragOverEvent e)
+        {
+            if (this.BeforeDragOver != null)
+            {
+                this.BeforeDragOver(sender, e);
+            }
+        }
+
+        internal void RaiseOnBeforeDropOrPaste(object sender, MdcCheckBoxEvents_BeforeDropOrPasteEvent e)
+        {
+            if (this.BeforeDropOrPaste != null)
+            {
+                this.BeforeDropOrPaste(sender, e);
+            }
+        }
+
+        internal void RaiseOnChange(object sender, EventArgs e)
+        {
+            if (this.Change != null)
+            {
+                this.Change(sender, e);
+            }
+        }
+
+        internal void RaiseOnClickEvent(object sender, EventArgs e)
+        {
+            if (this.ClickEvent != null)
+            {
+                this.ClickEvent(sender, e);
+            }
+        }
+
+        internal void RaiseOnDblClick(object sender, MdcCheckBoxEvents_DblClickEvent e)
+        {
+            if (this.DblClick != null)
+            {
+                this.DblClick(sender, e);
+            }
+        }
+
+        internal void RaiseOnError(object sender, MdcCheckBoxEvents_ErrorEvent e)
+        {
+            if (this.Error != null)
+            {
+                this.Error(sender, e);
+            }
+        }
+
+        internal void RaiseOnKeyDownEvent(object sender, MdcCheckBoxEvents_KeyDownEvent e)
+        {
+            if (this.KeyDownEvent != null)
+            {
+                this.KeyDownEvent(sender, e);
+            }
+        }
+
+        internal void RaiseOnKeyPressEvent(object sender, MdcCheckBoxEvents_KeyPressEvent e)
+        {
+            if (this.KeyPressEvent != null)
+            {
+                this.KeyPressEvent(sender, e);
+            }
+        }
+
+        internal void RaiseOnKeyUpEvent(object sender, MdcCheckBoxEvents_KeyUpEvent e)
+        {
+            if (this.KeyUpEvent != null)
+            {
+                this.KeyUpEvent(sender, e);
+            }
+        }
+
+        internal void RaiseOnMouseDownEvent(object sender, MdcCheckBoxEvents_MouseDownEvent e)
+        {
+            if (this.MouseDownEvent != null)
+            {
+                this.MouseDownEvent(sender, e);
+            }
+        }
+
+        internal void RaiseOnMouseMoveEvent(object sender, MdcCheckBoxEvents_MouseMoveEvent e)
+        {
+            if (this.MouseMoveEvent != null)
+            {
+                this.MouseMoveEvent(sender, e);
+            }
+        }
+
+        internal void RaiseOnMouseUpEvent(object sender, MdcCheckBoxEvents_MouseUpEvent e)
+        {
+            if (this.MouseUpEvent != null)
+            {
+                this.MouseUpEvent(sender, e);
+            }
+        }
+    }
 }

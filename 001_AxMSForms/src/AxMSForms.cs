@@ -8,6 +8,81 @@ namespace AxMSForms
     using System.Windows.Forms;
 
     /// <summary>
+    /// Event data for AddControl, holding the page index and the control that was added.
+    /// </summary>
+    public class MultiPageEvents_AddControlEvent
+    {
+        public MSForms.Control control;
+        public int index;
+
+        public MultiPageEvents_AddControlEvent(int index, MSForms.Control control)
+        {
+            this.index = index;
+            this.control = control;
+        }
+    }
+
+    /// <summary>
+    /// Event data for BeforeDragOver. cancel and effect are the control's return objects, so a
+    /// handler answers the control through them; the other fields are copies.
+    /// </summary>
+    public class MultiPageEvents_BeforeDragOverEvent
+    {
+        public MSForms.ReturnBoolean cancel;
+        public MSForms.Control control;
+        public MSForms.DataObject data;
+        public MSForms.ReturnEffect effect;
+        public int index;
+        public short shift;
+        public fmDragState state;
+        public float x;
+        public float y;
+
+        public MultiPageEvents_BeforeDragOverEvent(int index, MSForms.ReturnBoolean cancel, MSForms.Control control, MSForms.DataObject data, float x, float y, fmDragState state, MSForms.ReturnEffect effect, short shift)
+        {
+            this.index = index;
+            this.cancel = cancel;
+            this.control = control;
+            this.data = data;
+            this.x = x;
+            this.y = y;
+            this.state = state;
+            this.effect = effect;
+            this.shift = shift;
+        }
+    }
+
+    /// <summary>
+    /// Event data for BeforeDropOrPaste. cancel and effect are the control's return objects, as in
+    /// BeforeDragOver; the other fields are copies.
+    /// </summary>
+    public class MultiPageEvents_BeforeDropOrPasteEvent
+    {
+        public fmAction action;
+        public MSForms.ReturnBoolean cancel;
+        public MSForms.Control control;
+        public MSForms.DataObject data;
+        public MSForms.ReturnEffect effect;
+        public int index;
+        public short shift;
+        public float x;
+        public float y;
+
+        public MultiPageEvents_BeforeDropOrPasteEvent(int index, MSForms.ReturnBoolean cancel, MSForms.Control control, fmAction action, MSForms.DataObject data, float x, float y, MSForms.ReturnEffect effect, short shift)
+        {
+            this.index = index;
+            this.cancel = cancel;
+            this.control = control;
+            this.action = action;
+            this.data = data;
+            this.x = x;
+            this.y = y;
+            this.effect = effect;
+            this.shift = shift;
+        }
+    }
+
+    /// <summary>
     /// Event data for Click, holding the index passed by the control. Reassigning it has no effect
     /// on the control.
     /// </summary>

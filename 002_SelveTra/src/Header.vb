@@ -1,7 +1,7 @@
 Imports System.IO.Ports
 Imports System.Text
 Public Module Header
-    Declare Function timeGetTime Lib "winmm.dll" Alias "timeGetTime" () As Int64
+    Declare Function timeGetTime Lib "winmm.dll" Alias "timeGetTime" () As UInteger
     Public encUni As Encoding = Encoding.GetEncoding("utf-16")
     Public encSjis As Encoding = Encoding.GetEncoding("shift-jis")
     Public Enum PRC
@@ -125,9 +125,8 @@ Public Module Header
         k = 0
         s = ""
         Dim cl As Integer = Len(StrInput)
-        ' Input of two characters or fewer returns an empty string, so a single byte pair gets no
-        ' checksum.
-        If cl > 2 Then
+        ' Input of fewer than two characters holds no byte pair and returns an empty string.
+        If cl >= 2 Then
             For i = 1 To cl Step 2
                 n1 = Val("&H" & Mid$(StrInput, i, 1))
                 n2 = Val("&H" & Mid$(StrInput, i + 1, 1))

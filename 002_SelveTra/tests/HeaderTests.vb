@@ -38,9 +38,16 @@ Public Class HeaderTests
     End Sub
 
     <Fact>
+    Public Sub TimerCountsMilliseconds()
+        Dim start As Long = timeGetTime()
+        Threading.Thread.Sleep(50)
+        Assert.InRange(timeGetTime() - start, 40L, 5000L)
+    End Sub
+
+    <Fact>
     Public Sub EdgeCasesFollowTheStatedRules()
-        ' Two characters or fewer get no LRC.
-        Assert.Equal("", Mkchecksum3("01"))
+        ' One byte pair gets its LRC too: &H3A + &HC6 = &H100.
+        Assert.Equal("C6", Mkchecksum3("3A"))
         ' No bytes leave the CRC register at its start value.
         Assert.Equal("FFFF", Mkchecksum4(""))
         ' &H7A * 3 = &H16E keeps &H6E within a byte, and &H6E + &H92 = &H100.

@@ -2,10 +2,10 @@
 #include <stdint.h>
 #include <time.h>
 
-/* Milliseconds of a monotonic clock, as a 64-bit integer. */
-int64_t timeGetTime(void)
+/* Milliseconds of a monotonic clock, as a 32-bit DWORD that wraps as Windows' own does. */
+uint32_t timeGetTime(void)
 {
     struct timespec now;
     clock_gettime(CLOCK_MONOTONIC, &now);
-    return (int64_t)now.tv_sec * 1000 + now.tv_nsec / 1000000;
+    return (uint32_t)((uint64_t)now.tv_sec * 1000 + now.tv_nsec / 1000000);
 }
